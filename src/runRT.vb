@@ -1,0 +1,16 @@
+Class runRT
+    Inherits RT
+    Implements MyEvents
+    Public Props As New PropertysRun(Me)
+    Public Event Created(ByVal sender As Object, ByVal e As System.EventArgs) Implements MyEvents.Created
+
+    ''' <summary>
+    ''' Nothing in this class calls Load, so the context menu needs an explicit call.
+    ''' </summary>
+    Public Sub Load()
+        Props.AddContextMenu("", False)
+    End Sub
+    Public Sub RaiseCreate() Implements MyEvents.RaiseCreate
+        RaiseEvent Created(Me, New EventArgs)
+    End Sub
+End Class
