@@ -1,6 +1,14 @@
 Partial Module CodeAlg
 	Public WithEvents Window10Window10 As runF
 	Public WithEvents _Useful_objects0_Useful_objects0 As runF
+	Public WithEvents Window10OBJ10 As runM
+	Public WithEvents Window10OBJ20 As runM
+	Public WithEvents Window10OBJ30 As runM
+	Public WithEvents Window10OBJ40 As runM
+	Public WithEvents Window10OBJ50 As runM
+	Public WithEvents Window10OBJ60 As runM
+	Public WithEvents Window10OBJ70 As runM
+	Public WithEvents Window10OBJ80 As runM
 
 	Sub Window10Window10_DisposedEnd(ByVal sender As Object, ByVal e As EventArgs) Handles Window10Window10.Disposed
 		If daornet(Window10Window10.Props.MainForm) Then

@@ -1,4 +1,4 @@
-Public Class LLb : Inherits LinkLabel
+Public Class LLb : Inherits Windows.Forms.LinkLabel
     Public TypeObj As String = "Obi4niy"
     Public defaultName As String = trans("Ссылка", False, False, False, False)
     Public Props As New Propertys(Me)

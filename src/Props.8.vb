@@ -192,7 +192,7 @@ Partial Module Props 'Свойства программы
       'HWCategrs2
       HWCategrs2 = {HWOthers, HWCols, HWPapki, HWKnopkiMishi, HWKeys, _
                 HWAnchors, HWbkImStyles, HWCursori, HWDocks, HWFlatStyles, _
-                HWFonts, HWAligns, HWTextImages, HWBorderStyles, HWFixedPanels, _
+                HWFonts, HWAligns, HWTextImages, HWFixedPanels, HWBorderStyles, _
                 HWOrientations, HWDeskStyle, HWDeskResolution, HWTypeRegistry, HWTextPositions, _
                 HWScrollBarz, HWDisplayStyles, HWTextDirections, HWReadyStates, HWDocumentEncodings, HWRefreshs, _
                 HWFormBorderStyles, HWStartPositions, HWWindowStates, HWAlignments, HWCellBorderStyles, _

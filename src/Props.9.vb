@@ -113,10 +113,12 @@ Partial Module Props
         Prioritets = {s3, s4, s5, s6, s8, s9}
         othersSimb = {",", "(", ")", "[", "]", """"}
         Dim symbArrays() As Object = {uslovs, othersSimb}
+        x = 0
         For i = 0 To symbArrays.Length - 1
             For y = 0 To symbArrays(i).Length - 1
-                ReDim Preserve allSimb(i + y)
-                allSimb(i + y) = symbArrays(i)(y)
+                ReDim Preserve allSimb(x)
+                allSimb(x) = symbArrays(i)(y)
+                x += 1
             Next
         Next
         VBKeyWords = {"and", "or", "not", "nothing", "is", "isnot", "dim", "as", "string", "object", "integer", "char", "new", "public", "private", "class", "module", "array", "function", "event", "handles", "redim", "preserve", "if", "then", "else", "elseif", "end", "for", "to", "next", "step", "while", "do", "loop", "until"}

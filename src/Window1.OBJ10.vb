@@ -15,7 +15,6 @@ Partial Friend Module CodeAlg
         RunProj.GetObjFromUniqName("Window1.OBJL1").Props.Text = RunProj.GetObjFromUniqName("_Useful objects._Files and paths").Props.Getfilename(RunProj.GetObjFromUniqName("Window1.OBJ1").Props.Value)
         ' The extension checks below compare upper-cased text, so an extension such as .PNG or
         ' .Png takes the .png branch.
-        RunProj.GetObjFromUniqName("Window1.OBJL2").Props.Text = RunProj.GetObjFromUniqName("_Useful objects._Files and paths").Props.Getextension(RunProj.GetObjFromUniqName("Window1.OBJ1").Props.Value)
         ''Получить Расширение файла
         If returnBoolean(UCase(RunProj.GetObjFromUniqName("_Useful objects._Files and paths").Props.Getextension(RunProj.GetObjFromUniqName("Window1.OBJ1").Props.Value)) = UCase(".bmp")) Then
             '.bmp

@@ -7,7 +7,7 @@ Class runLLb
     ''' </summary>
     Public Props As New PropertysRun(Me)
     Public Event Created(ByVal sender As Object, ByVal e As System.EventArgs) Implements MyEvents.Created
-    Public Sub Load()
+    Public Sub Load() Implements MyEvents.Load
         Props.AddContextMenu("", False)
     End Sub
     Public Sub RaiseCreate() Implements MyEvents.RaiseCreate

@@ -3,7 +3,7 @@ Class runPb
     Implements MyEvents
     Public Props As New PropertysRun(Me)
     Public Event Created(ByVal sender As Object, ByVal e As System.EventArgs) Implements MyEvents.Created
-    Public Sub Load()
+    Public Sub Load() Implements MyEvents.Load
         Props.AddContextMenu("", False)
     End Sub
     ''' <summary>

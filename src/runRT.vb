@@ -4,10 +4,7 @@ Class runRT
     Public Props As New PropertysRun(Me)
     Public Event Created(ByVal sender As Object, ByVal e As System.EventArgs) Implements MyEvents.Created
 
-    ''' <summary>
-    ''' Nothing in this class calls Load, so the context menu needs an explicit call.
-    ''' </summary>
-    Public Sub Load()
+    Public Sub Load() Implements MyEvents.Load
         Props.AddContextMenu("", False)
     End Sub
     Public Sub RaiseCreate() Implements MyEvents.RaiseCreate

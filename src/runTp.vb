@@ -152,7 +152,7 @@ Friend Class runMMs
     Public Props As New PropertysRun(Me)
 
     Public Sub Load() Implements MyEvents.Load
-        Props(True) = Props(False)
+        Props.AddContextMenu("", False)
     End Sub
 
 

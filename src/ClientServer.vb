@@ -1,0 +1,25 @@
+''' <summary>
+''' Describes a client-server connection for the designer: the translated names of its properties, methods and events,
+''' plus the CS or runCS control it builds.
+''' </summary>
+Public Class ClientServer : Inherits Objetus
+    Public Propertys() As String = New String() {trans("Имя", False, False, False, False), _
+                                                 trans("Всплывающее меню", False, False, False, False)}
+    Public Methods() As String = New String() {}
+    Public Sobyts() As String = New String() {trans("Создание", False, False, False, False)}
+    Public PropertysUp() As String
+    Public SobytsUp() As String
+    Public MethodsUp() As String
+    Public Picture As String = "clientserver"
+
+    Sub New(Optional ByVal holostoi As Boolean = False, Optional ByVal isRun As Boolean = False, Optional ByVal fromEng As Boolean = False)
+        CreatePropertySobytsUp(Me)
+        Sobytia = SobytsUp
+        If isRun Then
+            CreateObject(New runCS, holostoi, isRun, fromEng)
+        Else
+            CreateObject(New CS, holostoi, isRun, fromEng)
+        End If
+    End Sub
+
+End Class

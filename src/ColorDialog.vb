@@ -1,0 +1,20 @@
+''' <summary>
+''' Describes a color dialog for the designer: the translated names of its properties, methods and events,
+''' plus the CD control it builds.
+''' </summary>
+Public Class ColorDialog : Inherits Objetus
+    Public Propertys() As String = New String() {trans("Имя", False, False, False, False)}
+    Public Methods() As String = New String() {}
+    Public Sobyts() As String = New String() {trans("Создание", False, False, False, False)}
+    Public PropertysUp() As String
+    Public SobytsUp() As String
+    Public MethodsUp() As String
+    Public Picture As String = "colordialog"
+
+    Sub New(Optional ByVal holostoi As Boolean = False, Optional ByVal isRun As Boolean = False, Optional ByVal fromEng As Boolean = False)
+        CreatePropertySobytsUp(Me)
+        Sobytia = SobytsUp
+        CreateObject(New CD, holostoi, isRun, fromEng)
+    End Sub
+
+End Class

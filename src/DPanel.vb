@@ -1,0 +1,25 @@
+''' <summary>
+''' Describes a split panel for the designer: the translated names of its properties, methods and events,
+''' plus the DP control it builds.
+''' </summary>
+Public Class DPanel : Inherits Objetus
+    Public Propertys() As String = New String() {trans("Имя", False, False, False, False), _
+                                                 trans("X", False, False, False, False), _
+                                                 trans("Y", False, False, False, False), _
+                                                 trans("Ширина", False, False, False, False), _
+                                                 trans("Вышина", False, False, False, False), _
+                                                 trans("Расстояние разделителя", False, False, False, False)}
+    Public Methods() As String = New String() {}
+    Public Sobyts() As String = New String() {trans("Создание", False, False, False, False)}
+    Public PropertysUp() As String
+    Public SobytsUp() As String
+    Public MethodsUp() As String
+    Public Picture As String = "dpanel"
+
+    Sub New(Optional ByVal holostoi As Boolean = False, Optional ByVal isRun As Boolean = False, Optional ByVal fromEng As Boolean = False)
+        CreatePropertySobytsUp(Me)
+        Sobytia = SobytsUp
+        CreateObject(New DP, holostoi, isRun, fromEng)
+    End Sub
+
+End Class

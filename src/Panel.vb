@@ -1,0 +1,24 @@
+''' <summary>
+''' Describes a panel for the designer: the translated names of its properties, methods and events,
+''' plus the P control it builds.
+''' </summary>
+Public Class Panel : Inherits Objetus
+    Public Propertys() As String = New String() {trans("Имя", False, False, False, False), _
+                                                 trans("X", False, False, False, False), _
+                                                 trans("Y", False, False, False, False), _
+                                                 trans("Ширина", False, False, False, False), _
+                                                 trans("Вышина", False, False, False, False)}
+    Public Methods() As String = New String() {}
+    Public Sobyts() As String = New String() {trans("Создание", False, False, False, False)}
+    Public PropertysUp() As String
+    Public SobytsUp() As String
+    Public MethodsUp() As String
+    Public Picture As String = "panel"
+
+    Sub New(Optional ByVal holostoi As Boolean = False, Optional ByVal isRun As Boolean = False, Optional ByVal fromEng As Boolean = False)
+        CreatePropertySobytsUp(Me)
+        Sobytia = SobytsUp
+        CreateObject(New P, holostoi, isRun, fromEng)
+    End Sub
+
+End Class

@@ -1,0 +1,25 @@
+''' <summary>
+''' Describes a print dialog for the designer: the translated names of its properties, methods and events,
+''' plus the PrD or runPrD control it builds.
+''' </summary>
+Public Class PrintDialog : Inherits Objetus
+    Public Propertys() As String = New String() {trans("Имя", False, False, False, False), _
+                                                 trans("Объект на печать", False, False, False, False)}
+    Public Methods() As String = New String() {}
+    Public Sobyts() As String = New String() {trans("Создание", False, False, False, False)}
+    Public PropertysUp() As String
+    Public SobytsUp() As String
+    Public MethodsUp() As String
+    Public Picture As String = "printdialog"
+
+    Sub New(Optional ByVal holostoi As Boolean = False, Optional ByVal isRun As Boolean = False, Optional ByVal fromEng As Boolean = False)
+        CreatePropertySobytsUp(Me)
+        Sobytia = SobytsUp
+        If isRun Then
+            CreateObject(New runPrD, holostoi, isRun, fromEng)
+        Else
+            CreateObject(New PrD, holostoi, isRun, fromEng)
+        End If
+    End Sub
+
+End Class

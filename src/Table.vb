@@ -1,0 +1,29 @@
+''' <summary>
+''' Describes a table for the designer: the translated names of its properties, methods and events,
+''' plus the Tl or runTl control it builds.
+''' </summary>
+Public Class Table : Inherits Objetus
+    Public Propertys() As String = New String() {trans("Имя", False, False, False, False), _
+                                                 trans("X", False, False, False, False), _
+                                                 trans("Y", False, False, False, False), _
+                                                 trans("Ширина", False, False, False, False), _
+                                                 trans("Вышина", False, False, False, False), _
+                                                 trans("Всплывающее меню", False, False, False, False)}
+    Public Methods() As String = New String() {}
+    Public Sobyts() As String = New String() {trans("Создание", False, False, False, False)}
+    Public PropertysUp() As String
+    Public SobytsUp() As String
+    Public MethodsUp() As String
+    Public Picture As String = "table"
+
+    Sub New(Optional ByVal holostoi As Boolean = False, Optional ByVal isRun As Boolean = False, Optional ByVal fromEng As Boolean = False)
+        CreatePropertySobytsUp(Me)
+        Sobytia = SobytsUp
+        If isRun Then
+            CreateObject(New runTl, holostoi, isRun, fromEng)
+        Else
+            CreateObject(New Tl, holostoi, isRun, fromEng)
+        End If
+    End Sub
+
+End Class

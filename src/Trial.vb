@@ -1,0 +1,25 @@
+''' <summary>
+''' Describes a trial for the designer: the translated names of its properties, methods and events,
+''' plus the Tr control it builds.
+''' </summary>
+Public Class Trial : Inherits Objetus
+    Public Propertys() As String = New String() {trans("Имя", False, False, False, False), _
+                                                 trans("X", False, False, False, False), _
+                                                 trans("Y", False, False, False, False), _
+                                                 trans("Ширина", False, False, False, False), _
+                                                 trans("Вышина", False, False, False, False), _
+                                                 trans("Текст поля", False, False, False, False)}
+    Public Methods() As String = New String() {}
+    Public Sobyts() As String = New String() {trans("Создание", False, False, False, False)}
+    Public PropertysUp() As String
+    Public SobytsUp() As String
+    Public MethodsUp() As String
+    Public Picture As String = "trial"
+
+    Sub New(Optional ByVal holostoi As Boolean = False, Optional ByVal isRun As Boolean = False, Optional ByVal fromEng As Boolean = False)
+        CreatePropertySobytsUp(Me)
+        Sobytia = SobytsUp
+        CreateObject(New Tr, holostoi, isRun, fromEng)
+    End Sub
+
+End Class
