@@ -1,6 +1,6 @@
 ''' <summary>
-''' Base of every descriptor: its control or component, its events, its form, and the values of
-''' the properties that the control has no member for.
+''' Base of every descriptor: its control or component, its events, its form, and the values its
+''' properties were given.
 ''' </summary>
 Public Class Objetus
     Public obj As Object
@@ -11,7 +11,8 @@ Public Class Objetus
     ''' </summary>
     Public MyForm As Forms
     ''' <summary>
-    ''' Kept values, by upper-cased property name.
+    ''' Kept values, by upper-cased property name: those the control has no member for, and in the
+    ''' designer all of them.
     ''' </summary>
     Public Svoistva As New Hashtable
 

@@ -21,6 +21,8 @@ Partial Module Props
     Public Function GetPropertyMethod(ByVal MyObj As Object, ByVal prop As String, ByVal word As String, ByVal args() As Object) As peremens.ErrString
         Dim o As Object = MyObj.obj
         prop = UCase(prop)
+        ' In the designer a property is the value it was given; the control shows its live state.
+        If Not isRUN() AndAlso MyObj.Svoistva.ContainsKey(prop) Then Return New peremens.ErrString(MyObj.Svoistva(prop))
         Try
             Select Case prop
                 Case UCase(trans("Имя")) : Return New peremens.ErrString(o.Name)
@@ -82,7 +84,7 @@ Partial Module Props
             Case trans("Число")
                 If Not IsNumeric(value) Then Return Oshibka(prop & ": " & trans("Нужно число") & ", " & value)
             Case trans("Цвет")
-                value = Trim(value)
+                value = value.Trim()
                 If Not Colors.ContainsKey(value) Then Return Oshibka(prop & ": " & trans("Нет такого цвета") & ", " & value)
             Case trans("Рисунок")
                 If value <> "Nothing" Then
@@ -126,19 +128,13 @@ Partial Module Props
         Catch ex As Exception
             Return Oshibka(prop & ": " & ex.Message)
         End Try
-        If Array.IndexOf(HranimyeSvoistva, prop) <> -1 Or prop = UCase(trans("Рисунок")) Or prop = UCase(trans("Иконка")) Then MyObj.Svoistva(prop) = value
+        MyObj.Svoistva(prop) = value
         Return New peremens.ErrString(value)
     End Function
 
     ''' <summary>
-    ''' The properties kept on the descriptor, and their values before any is set.
+    ''' A kept value, or its value before any is set.
     ''' </summary>
-    ReadOnly Property HranimyeSvoistva As String()
-        Get
-            Return {UCase(trans("Всплывающее меню")), UCase(trans("Главная форма")), UCase(trans("Запретить закрытие")), UCase(trans("Тип ввода")), UCase(trans("Объект на печать"))}
-        End Get
-    End Property
-
     Private Function Hranimoe(ByVal MyObj As Object, ByVal prop As String) As String
         If MyObj.Svoistva.ContainsKey(prop) Then Return MyObj.Svoistva(prop)
         Select Case prop
@@ -155,9 +151,15 @@ Partial Module Props
     Private Sub Pechat(ByVal objekt As Control, ByVal dialog As Windows.Forms.PrintDialog)
         Dim kartinka As New Bitmap(objekt.Width, objekt.Height)
         objekt.DrawToBitmap(kartinka, New Rectangle(0, 0, objekt.Width, objekt.Height))
+        ' Mono draws the control alone, without the controls on it.
+        For Each rebenok As Control In objekt.Controls
+            If rebenok.Visible Then rebenok.DrawToBitmap(kartinka, rebenok.Bounds)
+        Next
         Dim dokument As New Drawing.Printing.PrintDocument
         dokument.PrinterSettings = dialog.PrinterSettings
-        AddHandler dokument.PrintPage, Sub(sender As Object, e As Drawing.Printing.PrintPageEventArgs) e.Graphics.DrawImage(kartinka, e.MarginBounds.Location)
+        ' Scaled down to the page's margins when it is wider or higher.
+        Dim masshtab As Single = Math.Min(1, Math.Min(dokument.DefaultPageSettings.Bounds.Width * 0.8 / kartinka.Width, dokument.DefaultPageSettings.Bounds.Height * 0.8 / kartinka.Height))
+        AddHandler dokument.PrintPage, Sub(sender As Object, e As Drawing.Printing.PrintPageEventArgs) e.Graphics.DrawImage(kartinka, e.MarginBounds.X, e.MarginBounds.Y, kartinka.Width * masshtab, kartinka.Height * masshtab)
         dokument.Print()
     End Sub
 End Module

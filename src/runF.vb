@@ -5,6 +5,20 @@ Friend Class runF
 
     Public Shadows Event Created As MyEvents.CreatedEventHandler Implements MyEvents.Created
 
+    ''' <summary>
+    ''' Mono's Application.Exit raises FormClosing again on a window whose handler is still
+    ''' running, and the handler exits again; that inner call is passed over.
+    ''' </summary>
+    Protected Overrides Sub OnFormClosing(ByVal e As FormClosingEventArgs)
+        If zakryvaetsya Then Exit Sub
+        zakryvaetsya = True
+        Try
+            MyBase.OnFormClosing(e)
+        Finally
+            zakryvaetsya = False
+        End Try
+    End Sub
+
     Public Sub Load() Implements MyEvents.Load
         Props.AddContextMenu("", False)
     End Sub
@@ -17,4 +31,5 @@ Friend Class runF
 
 #End Region
 
+    Private zakryvaetsya As Boolean
 End Class
