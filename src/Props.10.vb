@@ -119,8 +119,9 @@ Partial Module Props
                     If value = "Nothing" Then o.Icon = Nothing Else o.Icon = New Icon(New MemoryStream(File.ReadAllBytes(MyPath(value))))
                 Case UCase(trans("Рисунок")) : o.Image = risunok
                 Case UCase(trans("Объект на печать"))
-                    If value <> "" And proj.GetObjFromUniqName(value) Is Nothing Then Return Oshibka(trans("Нет такого объекта") & ": " & value)
-                    If value <> "" Then Pechat(proj.GetObjFromUniqName(value), o.Dialog)
+                    Dim objekt As Object = If(value = "", Nothing, proj.GetObjFromUniqName(value))
+                    If value <> "" And objekt Is Nothing Then Return Oshibka(trans("Нет такого объекта") & ": " & value)
+                    If value <> "" Then Pechat(objekt, o.Dialog)
                 Case UCase(trans("Всплывающее меню")), UCase(trans("Главная форма")), UCase(trans("Запретить закрытие")), UCase(trans("Тип ввода"))
                 Case Else
                     Return Oshibka(trans("Нет такого свойства") & ": " & prop)
