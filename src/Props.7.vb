@@ -31,8 +31,8 @@ Partial Module Props
             izmenit(UCase(trans("Выделенная запись", False, False, False, False)), myObj.obj.SelectedItem, myObj, mozhno)
         End If
         If Iz.IsL(myObj) Then
-            izmenit(UCase(trans("Номера выделенных записей", False, False, False, False)), myObj.obj.SelectedIndex, myObj, mozhno)
-            izmenit(UCase(trans("Выделенные записи", False, False, False, False)), myObj.obj.SelectedItem, myObj, mozhno)
+            izmenit(UCase(trans("Номера выделенных записей", False, False, False, False)), String.Join(",", CType(myObj.obj.SelectedIndices, ListBox.SelectedIndexCollection).Cast(Of Integer)), myObj, mozhno)
+            izmenit(UCase(trans("Выделенные записи", False, False, False, False)), String.Join(",", CType(myObj.obj.SelectedItems, ListBox.SelectedObjectCollection).Cast(Of Object)), myObj, mozhno)
         End If
 
         fromIzmenenieBylo = False
@@ -59,8 +59,8 @@ Partial Module Props
         Dim bilo As Boolean = False
         If fromIzmenenieBylo Then Exit Sub
         fromIzmenenieBylo = True
-        If proj.ActiveForm Is Nothing Then Exit Sub
-        If proj.ActiveForm.ActiveObj Is Nothing Then Exit Sub
+        If proj.ActiveForm Is Nothing Then fromIzmenenieBylo = False : Exit Sub
+        If proj.ActiveForm.ActiveObj Is Nothing Then fromIzmenenieBylo = False : Exit Sub
         For i = 0 To proj.ActiveForm.ActiveObj.Length - 1
             o = proj.ActiveForm.ActiveObj(i)
             If Not Iz.IsTl(o) Then Continue For

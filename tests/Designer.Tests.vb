@@ -36,6 +36,20 @@ Public Class DesignerTests
         Assert.Equal(2, okno.Markers.Count)
         Props.ShowPropInEditProperty(Nothing)
         Assert.Equal("", My.MyProject.Forms.MainForm.EditProperty.Text)
+
+        Dim zapisi As New ListBoks(False, False)
+        zapisi.MyForm = okno
+        zapisi.obj.Items.AddRange({"a", "b", "c"})
+        zapisi.obj.SelectionMode = SelectionMode.MultiSimple
+        SetProperty(zapisi, "Номера выделенных записей", "1")
+        zapisi.obj.ClearSelected()
+        zapisi.obj.SetSelected(0, True)
+        zapisi.obj.SetSelected(2, True)
+        okno.ActiveObj = {zapisi}
+        IzmenenieBylo()
+        Assert.Equal("0,2", GetProperty(zapisi, "Номера выделенных записей").str)
+        Assert.Equal("a,c", GetProperty(zapisi, "Выделенные записи").str)
+        Assert.Equal(2, zapisi.obj.SelectedIndices.Count)
     End Sub
 
     <Fact>
