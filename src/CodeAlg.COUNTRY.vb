@@ -13,7 +13,7 @@ Partial Module CodeAlg
     If RunProj.isINITIALIZATED Then Exit Sub
     ' Created before On Error Resume Next, so an error in this constructor is not skipped and ends
     ' the handler before anything changes.
-    Dim pactclass As New PropertysSobyt(CType(Window10COUNTRY0.MyObj, Object), e, Nothing, "Changed value")
+    Dim Sobyt As New PropertysSobyt(CType(Window10COUNTRY0.MyObj, Object), e, Nothing, "Changed value")
 ' From here on a failing statement is skipped and the next one runs, so one bad object or
 ' unreadable file changes only its own line's property. Zavershit at the end is still reached
 ' after such errors.
@@ -110,7 +110,7 @@ On Error Resume Next
     RunProj.GetObjFromUniqName("Window1.OBJ7").Props.Value = RunProj.GetObjFromUniqName("_Useful objects._Text").Props.Split(RunProj.GetObjFromUniqName("Window1.FILES").Props.Value, "; ", Props.RandomNumber(RunProj.GetObjFromUniqName("Window1.FILEQ").Props.Value))
     RunProj.GetObjFromUniqName("Window1.OBJ8").Props.Value = RunProj.GetObjFromUniqName("_Useful objects._Text").Props.Split(RunProj.GetObjFromUniqName("Window1.FILES").Props.Value, "; ", Props.RandomNumber(RunProj.GetObjFromUniqName("Window1.FILEQ").Props.Value))
     ' Reached even when earlier statements failed, because of On Error Resume Next.
-    pactclass.Zavershit()
+    Sobyt.Zavershit()
   End Sub
 #End Region
 End Module

@@ -11,7 +11,7 @@ Partial Friend Module CodeAlg
 
         ' Opens the event record for this change; Zavershit at the end closes it. An early exit
         ' above skips both calls, so no record is left open.
-        Dim ps As New PropertysSobyt(Window10OBJ10.MyObj, e, Nothing, "Changed value")
+        Dim Sobyt As New PropertysSobyt(Window10OBJ10.MyObj, e, Nothing, "Changed value")
         RunProj.GetObjFromUniqName("Window1.OBJL1").Props.Text = RunProj.GetObjFromUniqName("_Useful objects._Files and paths").Props.Getfilename(RunProj.GetObjFromUniqName("Window1.OBJ1").Props.Value)
         ' The extension checks below compare upper-cased text, so an extension such as .PNG or
         ' .Png takes the .png branch.
@@ -50,7 +50,7 @@ Partial Friend Module CodeAlg
         End If
         ' Must stay the last step so that the record covers all the label and picture updates
         ' above.
-        ps.Zavershit()
+        Sobyt.Zavershit()
     End Sub
 
 

@@ -8,8 +8,8 @@ Partial Module CodeAlg
 			Exit Sub
 		End If
 		
-		' a is paired with a.Zavershit() at the end; keep all updates between them.
-		Dim a As New PropertysSobyt(Window10OBJ20.MyObj, e, Nothing, "Changed value")
+		' Sobyt is paired with Sobyt.Zavershit() at the end; keep all updates between them.
+		Dim Sobyt As New PropertysSobyt(Window10OBJ20.MyObj, e, Nothing, "Changed value")
 		' The file name is shown before the type check, so it appears for every file type.
 		RunProj.GetObjFromUniqName("Window1.OBJL2").Props.Text = RunProj.GetObjFromUniqName("_Useful objects._Files and paths").Props.Getfilename(RunProj.GetObjFromUniqName("Window1.OBJ2").Props.Value)
 		' Both sides go through UCase, so ".PNG" and ".png" match alike. Each test compares with a
@@ -37,7 +37,7 @@ Partial Module CodeAlg
 			' extension, or none, end here.
 			RunProj.GetObjFromUniqName("Window1.OBJI2").Props.Image = "Nothing"
 		End If
-		a.Zavershit()
+		Sobyt.Zavershit()
 	End Sub
 #End Region
 

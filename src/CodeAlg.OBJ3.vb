@@ -5,7 +5,7 @@ Partial Module CodeAlg
 
 	Public Sub Window10OBJ30_Changedvalue(ByVal sender As Object, ByVal e As System.EventArgs) Handles Window10OBJ30.ChangedValue
 		If RunProj.isINITIALIZATED Then Exit Sub
-		Dim Pr As New PropertysSobyt(Window10OBJ30.MyObj, e, Nothing, "Changed value")
+		Dim Sobyt As New PropertysSobyt(Window10OBJ30.MyObj, e, Nothing, "Changed value")
 		RunProj.GetObjFromUniqName("Window1.OBJL3").Props.Text = RunProj.GetObjFromUniqName("_Useful objects._Files and paths").Props.Getfilename(RunProj.GetObjFromUniqName("Window1.OBJ3").Props.Value)
 		If returnBoolean(CStr(UCase(RunProj.GetObjFromUniqName("_Useful objects._Files and paths").Props.Getextension(RunProj.GetObjFromUniqName("Window1.OBJ3").Props.Value)) = UCase(".bmp"))) Then
 			RunProj.GetObjFromUniqName("Window1.OBJI3").Props.Image = RunProj.GetObjFromUniqName("Window1.OBJ3").Props.Value
@@ -44,7 +44,7 @@ Partial Module CodeAlg
 				End If
 			End If
 		End If
-		Pr.Zavershit()
+		Sobyt.Zavershit()
 	End Sub
 
 #End Region

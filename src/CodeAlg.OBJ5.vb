@@ -8,7 +8,7 @@ Partial Friend Module CodeAlg
         ' Returns before the event record is created while RunProj.isINITIALIZATED is set, so
         ' changes raised in that phase leave the label and picture untouched.
         If RunProj.isINITIALIZATED Then : Return : End If
-        Dim _New_sobyt0 As New PropertysSobyt(Window10OBJ50.MyObj, e, Nothing, "Changed value")
+        Dim Sobyt As New PropertysSobyt(Window10OBJ50.MyObj, e, Nothing, "Changed value")
 
 
         RunProj.GetObjFromUniqName("Window1.OBJL5").Props.Text = _
@@ -67,7 +67,7 @@ RunProj.GetObjFromUniqName("_Useful objects._Files and paths").Props.Getfilename
         End If
 
         ' Closes the event record opened above, after both the label and the picture are set.
-        _New_sobyt0.Zavershit()
+        Sobyt.Zavershit()
     End Sub
 
 End Module

@@ -6,10 +6,10 @@ Partial Module CodeAlg
     ''' unique name rather than read from sender.
     ''' </summary>
     Public Sub Window10OBJ70_Changedvalue(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Window10OBJ70.ChangedValue
-        ' While RunProj.isINITIALIZATED is True nothing runs, so okno is never created and
+        ' While RunProj.isINITIALIZATED is True nothing runs, so Sobyt is never created and
         ' Zavershit is never called.
         If RunProj.isINITIALIZATED = True Then Exit Sub
-        Dim okno As PropertysSobyt = New PropertysSobyt(Window10OBJ70.MyObj, e, Nothing, "Changed value")
+        Dim Sobyt As New PropertysSobyt(Window10OBJ70.MyObj, e, Nothing, "Changed value")
         RunProj.GetObjFromUniqName("Window1.OBJL7").Props.Text = RunProj.GetObjFromUniqName("_Useful objects._Files and paths").Props.Getfilename(RunProj.GetObjFromUniqName("Window1.OBJ7").Props.Value)
         ' Both sides are upper-cased, so ".PNG" and ".png" match. The extension is compared with
         ' its leading dot.
@@ -36,8 +36,8 @@ Partial Module CodeAlg
             ' Any other extension, including none, assigns the text "Nothing" to reset the image.
             RunProj.GetObjFromUniqName("Window1.OBJI7").Props.Image = "Nothing"
         End If
-        ' Called only after the label and image are set, pairing with okno created above.
-        okno.Zavershit()
+        ' Called only after the label and image are set, pairing with Sobyt created above.
+        Sobyt.Zavershit()
     End Sub
 
 End Module

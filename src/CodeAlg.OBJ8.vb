@@ -3,9 +3,9 @@ Partial Module CodeAlg
         ' While RunProj.isINITIALIZATED is true the handler returns at once, so neither the label
         ' nor the preview is touched.
         If RunProj.isINITIALIZATED Then Exit Sub
-        ' xz is opened here and closed by Zavershit at the end, so Zavershit runs only if every
+        ' Sobyt is opened here and closed by Zavershit at the end, so Zavershit runs only if every
         ' step between completes.
-        Dim xz As New PropertysSobyt(Window10OBJ80.MyObj, e, Nothing, "Changed value")
+        Dim Sobyt As New PropertysSobyt(Window10OBJ80.MyObj, e, Nothing, "Changed value")
         ' The label is set before the extension test, so it updates even when the file is not a
         ' picture.
         RunProj.GetObjFromUniqName("Window1.OBJL8").Props.Text = _
@@ -34,6 +34,6 @@ Partial Module CodeAlg
             ' Any other extension, an empty one included, sets the preview to "Nothing".
             RunProj.GetObjFromUniqName("Window1.OBJI8").Props.Image = "Nothing"
         End If
-        xz.Zavershit()
+        Sobyt.Zavershit()
     End Sub
 End Module
