@@ -13,7 +13,7 @@ Partial Module CodeAlg
     If RunProj.isINITIALIZATED Then Exit Sub
     ' Created before On Error Resume Next, so an error in this constructor is not skipped and ends
     ' the handler before anything changes.
-    Dim Sobyt As New PropertysSobyt(CType(Window10COUNTRY0.MyObj, Object), e, Nothing, "Changed value")
+    Dim Sobyt As New PropertysSobyt(Window10COUNTRY0.MyObj, e, Nothing, "Changed value")
 ' From here on a failing statement is skipped and the next one runs, so one bad object or
 ' unreadable file changes only its own line's property. Zavershit at the end is still reached
 ' after such errors.

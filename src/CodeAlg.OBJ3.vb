@@ -7,31 +7,31 @@ Partial Module CodeAlg
 		If RunProj.isINITIALIZATED Then Exit Sub
 		Dim Sobyt As New PropertysSobyt(Window10OBJ30.MyObj, e, Nothing, "Changed value")
 		RunProj.GetObjFromUniqName("Window1.OBJL3").Props.Text = RunProj.GetObjFromUniqName("_Useful objects._Files and paths").Props.Getfilename(RunProj.GetObjFromUniqName("Window1.OBJ3").Props.Value)
-		If returnBoolean(CStr(UCase(RunProj.GetObjFromUniqName("_Useful objects._Files and paths").Props.Getextension(RunProj.GetObjFromUniqName("Window1.OBJ3").Props.Value)) = UCase(".bmp"))) Then
+		If returnBoolean(UCase(RunProj.GetObjFromUniqName("_Useful objects._Files and paths").Props.Getextension(RunProj.GetObjFromUniqName("Window1.OBJ3").Props.Value)) = UCase(".bmp")) Then
 			RunProj.GetObjFromUniqName("Window1.OBJI3").Props.Image = RunProj.GetObjFromUniqName("Window1.OBJ3").Props.Value
 		Else
-			If returnBoolean(CStr(UCase(RunProj.GetObjFromUniqName("_Useful objects._Files and paths").Props.Getextension(RunProj.GetObjFromUniqName("Window1.OBJ3").Props.Value)) = UCase(".png"))) Then
+			If returnBoolean(UCase(RunProj.GetObjFromUniqName("_Useful objects._Files and paths").Props.Getextension(RunProj.GetObjFromUniqName("Window1.OBJ3").Props.Value)) = UCase(".png")) Then
 				RunProj.GetObjFromUniqName("Window1.OBJI3").Props.Image = RunProj.GetObjFromUniqName("Window1.OBJ3").Props.Value
 			Else
-				If returnBoolean(CStr(UCase(RunProj.GetObjFromUniqName("_Useful objects._Files and paths").Props.Getextension(RunProj.GetObjFromUniqName("Window1.OBJ3").Props.Value)) = UCase(".jpg"))) Then
+				If returnBoolean(UCase(RunProj.GetObjFromUniqName("_Useful objects._Files and paths").Props.Getextension(RunProj.GetObjFromUniqName("Window1.OBJ3").Props.Value)) = UCase(".jpg")) Then
 					RunProj.GetObjFromUniqName("Window1.OBJI3").Props.Image = RunProj.GetObjFromUniqName("Window1.OBJ3").Props.Value
 				Else
-					If returnBoolean(CStr(UCase(RunProj.GetObjFromUniqName("_Useful objects._Files and paths").Props.Getextension(RunProj.GetObjFromUniqName("Window1.OBJ3").Props.Value)) = UCase(".jpeg"))) Then
+					If returnBoolean(UCase(RunProj.GetObjFromUniqName("_Useful objects._Files and paths").Props.Getextension(RunProj.GetObjFromUniqName("Window1.OBJ3").Props.Value)) = UCase(".jpeg")) Then
 						RunProj.GetObjFromUniqName("Window1.OBJI3").Props.Image = RunProj.GetObjFromUniqName("Window1.OBJ3").Props.Value
 					Else
-						If returnBoolean(CStr(UCase(RunProj.GetObjFromUniqName("_Useful objects._Files and paths").Props.Getextension(RunProj.GetObjFromUniqName("Window1.OBJ3").Props.Value)) = UCase(".tif"))) Then
+						If returnBoolean(UCase(RunProj.GetObjFromUniqName("_Useful objects._Files and paths").Props.Getextension(RunProj.GetObjFromUniqName("Window1.OBJ3").Props.Value)) = UCase(".tif")) Then
 							RunProj.GetObjFromUniqName("Window1.OBJI3").Props.Image = RunProj.GetObjFromUniqName("Window1.OBJ3").Props.Value
 						Else
-							If returnBoolean(CStr(UCase(RunProj.GetObjFromUniqName("_Useful objects._Files and paths").Props.Getextension(RunProj.GetObjFromUniqName("Window1.OBJ3").Props.Value)) = UCase(".tiff"))) Then
+							If returnBoolean(UCase(RunProj.GetObjFromUniqName("_Useful objects._Files and paths").Props.Getextension(RunProj.GetObjFromUniqName("Window1.OBJ3").Props.Value)) = UCase(".tiff")) Then
 								RunProj.GetObjFromUniqName("Window1.OBJI3").Props.Image = RunProj.GetObjFromUniqName("Window1.OBJ3").Props.Value
 							Else
-								If returnBoolean(CStr(UCase(RunProj.GetObjFromUniqName("_Useful objects._Files and paths").Props.Getextension(RunProj.GetObjFromUniqName("Window1.OBJ3").Props.Value)) = UCase(".gif"))) Then
+								If returnBoolean(UCase(RunProj.GetObjFromUniqName("_Useful objects._Files and paths").Props.Getextension(RunProj.GetObjFromUniqName("Window1.OBJ3").Props.Value)) = UCase(".gif")) Then
 									RunProj.GetObjFromUniqName("Window1.OBJI3").Props.Image = RunProj.GetObjFromUniqName("Window1.OBJ3").Props.Value
 								Else
-									If returnBoolean(CStr(UCase(RunProj.GetObjFromUniqName("_Useful objects._Files and paths").Props.Getextension(RunProj.GetObjFromUniqName("Window1.OBJ3").Props.Value)) = UCase(".ico"))) Then
+									If returnBoolean(UCase(RunProj.GetObjFromUniqName("_Useful objects._Files and paths").Props.Getextension(RunProj.GetObjFromUniqName("Window1.OBJ3").Props.Value)) = UCase(".ico")) Then
 										RunProj.GetObjFromUniqName("Window1.OBJI3").Props.Image = RunProj.GetObjFromUniqName("Window1.OBJ3").Props.Value
 									Else
-										If returnBoolean(CStr(UCase(RunProj.GetObjFromUniqName("_Useful objects._Files and paths").Props.Getextension(RunProj.GetObjFromUniqName("Window1.OBJ3").Props.Value)) = UCase(".cur"))) Then
+										If returnBoolean(UCase(RunProj.GetObjFromUniqName("_Useful objects._Files and paths").Props.Getextension(RunProj.GetObjFromUniqName("Window1.OBJ3").Props.Value)) = UCase(".cur")) Then
 											RunProj.GetObjFromUniqName("Window1.OBJI3").Props.Image = RunProj.GetObjFromUniqName("Window1.OBJ3").Props.Value
 										Else
 											RunProj.GetObjFromUniqName("Window1.OBJI3").Props.Image = "Nothing"

@@ -16,41 +16,41 @@ RunProj.GetObjFromUniqName("_Useful objects._Files and paths").Props.Getfilename
 
         ' Both sides go through UCase, so "photo.JPG" and "photo.jpg" match alike; the extension
         ' is compared with its leading dot.
-        If returnBoolean((UCase(RunProj.GetObjFromUniqName("_Useful objects._Files and paths").Props.Getextension(RunProj.GetObjFromUniqName("Window1.OBJ5").Props.Value))) = UCase((".bmp"))) Then
+        If returnBoolean(UCase(RunProj.GetObjFromUniqName("_Useful objects._Files and paths").Props.Getextension(RunProj.GetObjFromUniqName("Window1.OBJ5").Props.Value)) = UCase(".bmp")) Then
             ' The picture gets the path string itself; every matching branch assigns the same
             ' value, so the order of checks only affects speed.
             RunProj.GetObjFromUniqName("Window1.OBJI5").Props.Image = RunProj.GetObjFromUniqName("Window1.OBJ5").Props.Value
         Else
             '#UCASE 
-            If returnBoolean((UCase(RunProj.GetObjFromUniqName("_Useful objects._Files and paths").Props.Getextension(RunProj.GetObjFromUniqName("Window1.OBJ5").Props.Value))) = UCase((".png"))) Then
+            If returnBoolean(UCase(RunProj.GetObjFromUniqName("_Useful objects._Files and paths").Props.Getextension(RunProj.GetObjFromUniqName("Window1.OBJ5").Props.Value)) = UCase(".png")) Then
                 RunProj.GetObjFromUniqName("Window1.OBJI5").Props.Image = RunProj.GetObjFromUniqName("Window1.OBJ5").Props.Value
             Else
                 '#UCASE 
-                If returnBoolean((UCase(RunProj.GetObjFromUniqName("_Useful objects._Files and paths").Props.Getextension(RunProj.GetObjFromUniqName("Window1.OBJ5").Props.Value))) = UCase((".jpg"))) Then
+                If returnBoolean(UCase(RunProj.GetObjFromUniqName("_Useful objects._Files and paths").Props.Getextension(RunProj.GetObjFromUniqName("Window1.OBJ5").Props.Value)) = UCase(".jpg")) Then
                     RunProj.GetObjFromUniqName("Window1.OBJI5").Props.Image = RunProj.GetObjFromUniqName("Window1.OBJ5").Props.Value
                 Else
                     '#UCASE 
-                    If returnBoolean((UCase(RunProj.GetObjFromUniqName("_Useful objects._Files and paths").Props.Getextension(RunProj.GetObjFromUniqName("Window1.OBJ5").Props.Value))) = UCase((".jpeg"))) Then
+                    If returnBoolean(UCase(RunProj.GetObjFromUniqName("_Useful objects._Files and paths").Props.Getextension(RunProj.GetObjFromUniqName("Window1.OBJ5").Props.Value)) = UCase(".jpeg")) Then
                         RunProj.GetObjFromUniqName("Window1.OBJI5").Props.Image = RunProj.GetObjFromUniqName("Window1.OBJ5").Props.Value
                     Else
                         '#UCASE 
-                        If returnBoolean((UCase(RunProj.GetObjFromUniqName("_Useful objects._Files and paths").Props.Getextension(RunProj.GetObjFromUniqName("Window1.OBJ5").Props.Value))) = UCase(".tif")) Then
+                        If returnBoolean(UCase(RunProj.GetObjFromUniqName("_Useful objects._Files and paths").Props.Getextension(RunProj.GetObjFromUniqName("Window1.OBJ5").Props.Value)) = UCase(".tif")) Then
                             RunProj.GetObjFromUniqName("Window1.OBJI5").Props.Image = RunProj.GetObjFromUniqName("Window1.OBJ5").Props.Value
                         Else
                             '#UCASE 
-                            If returnBoolean((UCase(RunProj.GetObjFromUniqName("_Useful objects._Files and paths").Props.Getextension(RunProj.GetObjFromUniqName("Window1.OBJ5").Props.Value))) = UCase(".tiff")) Then
+                            If returnBoolean(UCase(RunProj.GetObjFromUniqName("_Useful objects._Files and paths").Props.Getextension(RunProj.GetObjFromUniqName("Window1.OBJ5").Props.Value)) = UCase(".tiff")) Then
                                 RunProj.GetObjFromUniqName("Window1.OBJI5").Props.Image = RunProj.GetObjFromUniqName("Window1.OBJ5").Props.Value
                             Else
                                 '#UCASE 
-                                If returnBoolean((UCase(RunProj.GetObjFromUniqName("_Useful objects._Files and paths").Props.Getextension(RunProj.GetObjFromUniqName("Window1.OBJ5").Props.Value))) = UCase(".gif")) Then
+                                If returnBoolean(UCase(RunProj.GetObjFromUniqName("_Useful objects._Files and paths").Props.Getextension(RunProj.GetObjFromUniqName("Window1.OBJ5").Props.Value)) = UCase(".gif")) Then
                                     RunProj.GetObjFromUniqName("Window1.OBJI5").Props.Image = RunProj.GetObjFromUniqName("Window1.OBJ5").Props.Value
                                 Else
                                     '#UCASE 
-                                    If returnBoolean((UCase(RunProj.GetObjFromUniqName("_Useful objects._Files and paths").Props.Getextension(RunProj.GetObjFromUniqName("Window1.OBJ5").Props.Value))) = UCase(".ico")) Then
+                                    If returnBoolean(UCase(RunProj.GetObjFromUniqName("_Useful objects._Files and paths").Props.Getextension(RunProj.GetObjFromUniqName("Window1.OBJ5").Props.Value)) = UCase(".ico")) Then
                                         RunProj.GetObjFromUniqName("Window1.OBJI5").Props.Image = RunProj.GetObjFromUniqName("Window1.OBJ5").Props.Value
                                     Else
                                         '#UCASE 
-                                        If returnBoolean((UCase(RunProj.GetObjFromUniqName("_Useful objects._Files and paths").Props.Getextension(RunProj.GetObjFromUniqName("Window1.OBJ5").Props.Value))) = UCase(".cur")) Then
+                                        If returnBoolean(UCase(RunProj.GetObjFromUniqName("_Useful objects._Files and paths").Props.Getextension(RunProj.GetObjFromUniqName("Window1.OBJ5").Props.Value)) = UCase(".cur")) Then
                                             ' After .cur, any other extension, or none, reaches
                                             ' the Else below, which assigns the text "Nothing",
                                             ' not the Nothing keyword.
