@@ -2,7 +2,7 @@ Imports System.Runtime.InteropServices, System.Threading
 
 
 Partial Module CodeAlg
-#Region "Old events"
+#Region " Window10COUNTRY0 "
   ''' <summary>
   ''' Runs when Window1.COUNTRY changes: it sets the title, colours, guide text, guide picture and
   ''' eight random file slots for the chosen country.

@@ -1,7 +1,7 @@
 Partial Module CodeAlg
 
 
-#Region " Other Functions "
+#Region " Window10OBJ30 "
 
 	Public Sub Window10OBJ30_Changedvalue(ByVal sender As Object, ByVal e As System.EventArgs) Handles Window10OBJ30.ChangedValue
 		If RunProj.isINITIALIZATED Then Exit Sub
